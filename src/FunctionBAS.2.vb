@@ -1,9 +1,65 @@
 Imports ADODB
+Imports System.Net.Mail
 
 Partial Module FunctionBAS
 
     Public conSQL As Connection
     Public mailErrors As String
+
+#Region "Server and messages"
+    ''' <summary>
+    ''' Opens conSQL from the ConnectionString setting when it is not open yet; False, without
+    ''' throwing, when it can't be opened.
+    ''' </summary>
+    Public Function ConnectServer() As Boolean
+        Try
+            If conSQL Is Nothing OrElse conSQL.State = ObjectStateEnum.adStateClosed Then
+                conSQL = New Connection
+                conSQL.Open(My.Settings.ConnectionString)
+            End If
+            Return conSQL.State = ObjectStateEnum.adStateOpen
+        Catch ex As Exception
+            Debug.Print(ex.Message)
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Every caller puts the result inside a quoted SQL literal, so each single quote is doubled.
+    ''' </summary>
+    Public Function CleanString(ByVal Text As String, ByVal Flag1 As Boolean, ByVal Flag2 As Boolean, ByVal Flag3 As Boolean, ByVal Flag4 As Boolean) As String
+        Return Text.Replace("'", "''")
+    End Function
+
+    Public Sub DoEvents()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' The program runs unattended, so the message is recorded and no dialog is shown.
+    ''' </summary>
+    Public Sub Feedback(ByVal ex As Exception, ByVal Message As String, ByVal Detail As String, ByVal Kind As String)
+        Debug.Print(Kind & ": " & Message)
+        mailErrors = mailErrors & vbCrLf & Message
+    End Sub
+
+    ''' <summary>
+    ''' Sends the message as a mail through the mail settings of App.config; "OK", or the error.
+    ''' </summary>
+    Public Function SendMessage(ByVal Recipient As String, ByVal Message As String, ByVal Title As String, ByVal Reference As Double, ByVal Source As String) As String
+        Try
+            Using SmtpMail As New SmtpClient(), Mail As New MailMessage()
+                Mail.To.Add(Recipient)
+                Mail.Subject = Title
+                Mail.Body = Message
+                SmtpMail.Send(Mail)
+            End Using
+            Return "OK"
+        Catch ex As Exception
+            Return ex.Message
+        End Try
+    End Function
+#End Region
 
 #Region "SQL Queries and Grids"
     Public Sub CreateNoResultsGrid(ByVal dGrid As DataGridView)
