@@ -5,7 +5,7 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 API=http://127.0.0.1:8099/
-REPORTS=/tmp/VelraNo/Reports
+REPORTS=/tmp/ReportService
 # Lets Mono run C:\VelraNo\Runtimes\AVReporting.exe, the follow-up tool that PDFEngine4 starts.
 export MONO_IOMAP=all
 
@@ -18,7 +18,7 @@ if [ -n "$missing" ]; then
     DEBIAN_FRONTEND=noninteractive apt-get install -y $missing
 fi
 
-pg_ctlcluster 15 main start 2>/dev/null || true
+pg_ctlcluster 15 main start >/dev/null 2>&1 || true
 until pg_isready -h 127.0.0.1 -q; do sleep 1; done
 sql() { su postgres -c "psql -v ON_ERROR_STOP=1 -qtA $*"; }
 [ "$(sql "-c \"SELECT 1 FROM pg_roles WHERE rolname = 'velrano'\"")" = 1 ] ||
@@ -40,7 +40,7 @@ case "${1:-}" in
 test)
     build tests/PDFEngine4.Tests.vbproj
     runner=$(ls -d "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/nunit.consolerunner/*/tools/nunit3-console.exe | tail -n 1)
-    xvfb-run -a mono "$runner" tests/bin/Debug/net48/PDFEngine4.Tests.dll --noresult
+    xvfb-run -a mono "$runner" tests/bin/Debug/net48/PDFEngine4.Tests.dll --inprocess --noresult
     ;;
 start)
     mono stubs/ReportService/bin/Debug/net48/ReportService.exe "$API" stubs/ReportService/Templates "$REPORTS" &
