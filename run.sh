@@ -40,7 +40,7 @@ case "${1:-}" in
 test)
     build tests/PDFEngine4.Tests.vbproj
     runner=$(ls -d "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/nunit.consolerunner/*/tools/nunit3-console.exe | tail -n 1)
-    xvfb-run -a mono "$runner" tests/bin/Debug/net48/PDFEngine4.Tests.dll --inprocess --noresult
+    xvfb-run -a mono "$runner" --inprocess tests/bin/Debug/net48/PDFEngine4.Tests.dll
     ;;
 start)
     mono stubs/ReportService/bin/Debug/net48/ReportService.exe "$API" stubs/ReportService/Templates "$REPORTS" &
