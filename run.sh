@@ -26,9 +26,12 @@ sql() { su postgres -c "psql -v ON_ERROR_STOP=1 -qtA $*"; }
 if [ "$(sql "-c \"SELECT 1 FROM pg_database WHERE datname = 'velrano'\"")" != 1 ]; then
     sql "-c \"CREATE DATABASE velrano OWNER velrano\""
     sql "-c \"ALTER DATABASE velrano SET datestyle = 'ISO, MDY'\""
-    sql "-d velrano" < stubs/sqlserver.sql
-    PGPASSWORD=velrano psql -h 127.0.0.1 -U velrano -d velrano -v ON_ERROR_STOP=1 -q < src/Database/schema.sql
+    schema=src/Database/schema.sql
 fi
+# Loaded on every start, so that a database made before a change of the stand-in gets it too.
+sql "-d velrano" < stubs/sqlserver.sql
+[ -z "${schema:-}" ] ||
+    PGPASSWORD=velrano psql -h 127.0.0.1 -U velrano -d velrano -v ON_ERROR_STOP=1 -q < "$schema"
 
 build() { dotnet build "$@" -nologo -v quiet -clp:NoSummary; }
 build src/PDFEngine4.vbproj

@@ -114,7 +114,7 @@ Public Class DailyRunTests
         StartService()
         RunEngine()
 
-        Assert.AreEqual({"1|10|30|20|10|7|3|1|0|1|1|67"}, Rows("SELECT IDSite, IDAsset, TotalTags, TotalScanned, TotalMissed, AvgScanned, TotalPatrols, FailedPatrols, IncompletePatrols, AcceptablePatrols, CompletePatrols, Performance FROM ReportStats"))
+        Assert.AreEqual({"1|10|30|20|10|6|3|1|0|1|1|67"}, Rows("SELECT IDSite, IDAsset, TotalTags, TotalScanned, TotalMissed, AvgScanned, TotalPatrols, FailedPatrols, IncompletePatrols, AcceptablePatrols, CompletePatrols, Performance FROM ReportStats"))
         Assert.AreEqual({"1|INTRUSION|2", "1|PATROL FAILED|1", "2|LOW BATTERY|1"}, Rows("SELECT IDSite, AlertType, Value FROM AlertStats ORDER BY IDSite, AlertType"))
         Assert.AreEqual({"1", "2"}, Rows("SELECT IDSite FROM ReportRuns ORDER BY IDSite"))
     End Sub
