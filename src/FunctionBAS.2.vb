@@ -242,6 +242,7 @@ Partial Module FunctionBAS
             If rs.EOF = False Then
                 cID = rs.Fields("IDClient").Value
             End If
+            rs.Close()
 
         Catch ex As Exception
 
@@ -259,6 +260,7 @@ Partial Module FunctionBAS
             If rs.EOF = False Then
                 aID = rs.Fields("IDAlgorithm").Value
             End If
+            rs.Close()
 
         Catch ex As Exception
 

@@ -100,6 +100,7 @@ Partial Module FunctionBAS
                 i += 1
                 j = str2.IndexOf(" "c, j) + 1
                 count += 1
+                If i = str1.Length Then Exit For
             End If
             While (j < str2.Length AndAlso str2(j) <> " "c)
                 If (str1(i) = str2(j)) Then
@@ -280,7 +281,10 @@ Partial Module FunctionBAS
 
             rs.Close()
 
-            While Parent > 0
+            ' A parent seen before (a missing parent record or a cycle) ends the walk.
+            Dim Visited As New List(Of Double)
+            While Parent > 0 AndAlso Not Visited.Contains(Parent)
+                Visited.Add(Parent)
 
                 rs = RecordsetCreator("Select * From Organigram Where IDOrganigram = " & Parent)
 
@@ -419,6 +423,7 @@ Partial Module FunctionBAS
 
             If rs.EOF Then
                 ExecuteCommand("Insert Into WorkplaceTypes (WorkplaceType, WorkplaceCode) Values ('" & safeType & "', '" & safeType & "')")
+                rs.Close()
                 rs = RecordsetCreator("Select * From WorkplaceTypes Where WorkplaceType = '" & safeType & "' OR WorkplaceCode = '" & safeType & "'")
             End If
 
@@ -465,10 +470,11 @@ Partial Module FunctionBAS
             rs = RecordsetCreator("Select * From Persons Where IDPerson = " & IDPerson)
 
             If Not rs.EOF Then
-                ID = rs("ID").Value
-                EmployeeNumber = rs("EmployeeNumber").Value
-                Cell = rs("Cell").Value
-                Mail = rs("Mail").Value
+                ' A null field is taken as empty text.
+                ID = rs("ID").Value & ""
+                EmployeeNumber = rs("EmployeeNumber").Value & ""
+                Cell = rs("Cell").Value & ""
+                Mail = rs("Mail").Value & ""
             End If
 
             rs.Close()
@@ -498,6 +504,7 @@ Partial Module FunctionBAS
                 Dim IDUserGroup As Double = RetrieveValueWithInput("UserGroups", "UserGroup", "IDUserGroup", "Default tasking group")
 
                 ExecuteCommand("Insert Into Users (IDPerson, IDUserGroup, Username, Password) Values (" & IDPerson & ", " & IDUserGroup & ", '" & Replace(Username, "'", "''") & "', '" & pass & "')")
+                rs.Close()
                 rs = RecordsetCreator("Select IDUser From Users Where IDPerson = " & IDPerson)
 
 

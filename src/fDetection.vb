@@ -57,7 +57,7 @@ Public Class fDetection
                         Dim ReportDate As String = Format(Now, "yyyy-MM-dd")
                         ' The upper bound of 06:00:01 still counts a patrol that starts at exactly
                         ' 06:00:00.
-                        Dim PatrolCount As Double = RetrieveData("Select IDPatrol FROM PatrolAuditView WHERE IDAsset = " & RS.Fields("IDAsset").Value & " AND IDSite = " & RS.Fields("IDSite").Value & " AND PatrolStart > '" & RunDate & "' AND PatrolStart < '" & Format(RunDateEnd, "yyyy-MM-dd") & " 06:00:01'", "IDPatrol", False, False)
+                        Dim PatrolCount As Double = RetrieveData("Select IDPatrol FROM PatrolAuditView WHERE IDAsset = " & RS.Fields("IDAsset").Value & " AND IDSite = " & RS.Fields("IDSite").Value & " AND PatrolStart > '" & Format(RunDate, "yyyy-MM-dd HH:mm:ss") & "' AND PatrolStart < '" & Format(RunDateEnd, "yyyy-MM-dd") & " 06:00:01'", "IDPatrol", False, False)
                         If PatrolCount > 0 Then
                             'We dont want a older report generated then required....
                             GenerateStats(RS.Fields("IDSite").Value, RS.Fields("IDAsset").Value, RunDate, RunDateEnd)
@@ -78,9 +78,9 @@ Public Class fDetection
                             ValueArray(2) = Format(DateAdd(DateInterval.Second, -1, RunDateEnd), "yyyy-MM-dd HH:mm:ss")
                             ValueArray(3) = IDAsset
                             Dim ReportTemplate As String = "C:\Reports\VelraNo\SiteReport.rpt"
-                            ' The name ends in the window end as ddMMyyyyHHmmss, so it always
-                            ' finishes with 060000.
-                            Dim ReportName As String = "VELRANO_REPORT_" & IDSite & "_" & Format(RunDateEnd, "ddMMyyyyHHmmss")
+                            ' The name holds the site and the asset, and ends in the window end as
+                            ' ddMMyyyyHHmmss, so it always finishes with 060000.
+                            Dim ReportName As String = "VELRANO_REPORT_" & IDSite & "_" & IDAsset & "_" & Format(RunDateEnd, "ddMMyyyyHHmmss")
                             Dim sResult As String = RS2.RenderReport(ReportTemplate, ReportName, TypeArray, ValueArray)
                             ' Retries once. "invalid" matches in any case, but "ERROR" matches
                             ' only in upper case.
@@ -172,8 +172,8 @@ Public Class fDetection
             Dim FailedAlerts As Integer = RetrieveData("SELECT COUNT(DISTINCT IDPatrol) As Value FROM Patrols WHERE Status = 'FAILED PATROL' AND IDAsset = " & IDAsset & " AND IDSite = " & IDSite & " AND PatrolStart > '" & FromDate & "' AND PatrolEnd < '" & EndDateS & "' GROUP BY IDSite, IDAsset", "Value", False, False)
             If FailedAlerts > 0 Then ExecuteCommand("Insert Into AlertStats (IDSite, IDAsset, AlertType, Value) Values (" & IDSite & ", " & IDAsset & ", 'PATROL FAILED', " & FailedAlerts & ")")
             ' Failed-type alerts are left out here; failed patrols are recorded above as 'PATROL
-            ' FAILED'. Rows are grouped per asset, although the filter is on site only.
-            ExecuteCommand("Insert Into AlertStats (IDSite, IDAsset, AlertType, Value) SELECT IDSite, IDAsset, AlertType, COUNT(IDAlert) AS Value FROM AlertsView WHERE IDSite = " & IDSite & " AND (NOT (AlertType LIKE '%failed%')) AND Started > '" & FromDate & "' AND Started < '" & EndDateS & "' GROUP BY IDSite, IDAsset, AlertType")
+            ' FAILED'.
+            ExecuteCommand("Insert Into AlertStats (IDSite, IDAsset, AlertType, Value) SELECT IDSite, IDAsset, AlertType, COUNT(IDAlert) AS Value FROM AlertsView WHERE IDSite = " & IDSite & " AND IDAsset = " & IDAsset & " AND (NOT (AlertType LIKE '%failed%')) AND Started > '" & FromDate & "' AND Started < '" & EndDateS & "' GROUP BY IDSite, IDAsset, AlertType")
         Catch ex As Exception
             Debug.Print(ex.Message)
         End Try
@@ -194,12 +194,11 @@ Public Class fDetection
             Dim Result As String = "OK"
             If File.Exists("C:\Exports\" & FileName & ".pdf") Then
                 Dim Attachment = New Attachment("C:\Exports\" & FileName & ".pdf")
+                ' The account's user name and password come from the mail settings of App.config.
                 Dim SmtpMail As New SmtpClient()
-                SmtpMail.UseDefaultCredentials = False
-                SmtpMail.Credentials = New System.Net.NetworkCredential("reports@velrano.co.za", "<SMTP_PASSWORD>")
                 SmtpMail.Host = "mail.velrano.co.za"
                 SmtpMail.Port = 587
-                SmtpMail.EnableSsl = False
+                SmtpMail.EnableSsl = True
                 Dim Mail As New MailMessage
                 With Mail
                     .To.Add(Recipient)
@@ -215,6 +214,8 @@ Public Class fDetection
                 Catch ex As Exception
                     Result = ex.Message
                 End Try
+                Mail.Dispose()
+                SmtpMail.Dispose()
                 ' Every send attempt is logged, with Result set to "OK" or to the send exception's
                 ' message.
                 ExecuteCommand("Insert Into Messaging (IDPerson, Title, Recipient, Message, Result) Values (" & IDPerson & ", '" & CleanString(Title, False, False, False, False) & "', '" & Recipient.Replace("'", "''") & "', '" & CleanString(Body, False, False, False, False) & "', '" & CleanString(Result, False, False, False, False) & "')")

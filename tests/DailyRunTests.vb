@@ -48,14 +48,50 @@ Public Class DailyRunTests
 
         Dim Runs As List(Of String) = Rows("SELECT IDSite, IDAsset, URL FROM ReportRuns ORDER BY IDSite")
         Dim Stamp As String = Date.Today.ToString("ddMMyyyy") & "060000"
-        Assert.AreEqual({"1|10|http://127.0.0.1:8099/reports/VELRANO_REPORT_1_" & Stamp & ".txt",
-                         "2|20|http://127.0.0.1:8099/reports/VELRANO_REPORT_2_" & Stamp & ".txt"}, Runs)
+        Assert.AreEqual({"1|10|http://127.0.0.1:8099/reports/VELRANO_REPORT_1_10_" & Stamp & ".txt",
+                         "2|20|http://127.0.0.1:8099/reports/VELRANO_REPORT_2_20_" & Stamp & ".txt"}, Runs)
         Dim Report As String = New Net.WebClient().DownloadString(Runs(0).Split("|"c)(2))
         StringAssert.Contains("IDSite = 1" & vbLf & "FromDate = " & Yesterday.ToString("yyyy-MM-dd") & " 06:00:00" & vbLf &
                               "EndDate = " & Date.Today.ToString("yyyy-MM-dd") & " 05:59:59" & vbLf & "IDAsset = 10", Report.Replace(vbCr, ""))
         Assert.AreEqual({"1|1|100", "2|1|0"}, Rows("SELECT IDSite, TotalPatrols, Performance FROM ReportStats ORDER BY IDSite"))
         Assert.AreEqual({"2|PATROL FAILED|1"}, Rows("SELECT IDSite, AlertType, Value FROM AlertStats"))
         Assert.AreEqual(1, File.ReadAllLines(ToolLog).Length)
+    End Sub
+
+    <Test>
+    Public Sub EachAssetOfASiteGetsItsOwnReportAndAlertFigures()
+        AddSite(1, 4)
+        AddPatrol(101, 1, 8, 9, "COMPLETE PATROL")
+        AddAlert(1, "INTRUSION", 14)
+        Execute("INSERT INTO Assets VALUES (11, 1, 'DEV-11')")
+        Execute("INSERT INTO Patrols VALUES (102, 1, 11, @p0, @p1, 'COMPLETE PATROL', 10, 10, 0)", Yesterday.AddHours(10), Yesterday.AddHours(11))
+        Execute("INSERT INTO Scans VALUES (1, 11, 102, @p0)", Yesterday.AddHours(10))
+        Execute("INSERT INTO Alerts (IDSite, IDAsset, AlertType, Started) VALUES (1, 11, 'INTRUSION', @p0)", Yesterday.AddHours(15))
+        StartService()
+        RunEngine()
+
+        Dim Runs As List(Of String) = Rows("SELECT IDAsset, URL FROM ReportRuns")
+        Assert.AreEqual(2, Runs.Count)
+        For Each Run As String In Runs
+            StringAssert.Contains("IDAsset = " & Run.Split("|"c)(0), New Net.WebClient().DownloadString(Run.Split("|"c)(1)))
+        Next
+        Assert.AreEqual({"10|INTRUSION|1", "11|INTRUSION|1"}, Rows("SELECT IDAsset, AlertType, Value FROM AlertStats ORDER BY IDAsset"))
+    End Sub
+
+    <Test>
+    Public Sub ADayMonthCultureStillFindsThePatrolsOfTheWindow()
+        AddSite(1, 4)
+        AddPatrol(101, 1, 8, 9, "COMPLETE PATROL")
+        StartService()
+        Dim Culture As String = Environment.GetEnvironmentVariable("LC_ALL")
+        Environment.SetEnvironmentVariable("LC_ALL", "en_GB.UTF-8")
+        Try
+            RunEngine()
+        Finally
+            Environment.SetEnvironmentVariable("LC_ALL", Culture)
+        End Try
+
+        Assert.AreEqual({"1"}, Rows("SELECT IDSite FROM ReportRuns"))
     End Sub
 
     <Test>
