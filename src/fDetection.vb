@@ -9,8 +9,6 @@ Imports System.IO
 ''' </summary>
 Public Class fDetection
     Dim WithEvents tCycle As New Timer
-    Dim RS As ReportService.SiloFunctions
-    Dim bCoding As Boolean = False
     Dim Batch As Integer = 0
 
     Private Sub fDetection_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -37,9 +35,6 @@ Public Class fDetection
     Private Sub GenerateReportDay()
         Try
             If ConnectServer() Then
-                'Initiate Webservice
-                Me.RS = New ReportService.SiloFunctions
-                Dim sApi As String = My.Settings.API
                 ' The window is the previous day at 06:00:00 up to today at 06:00:00, so each run
                 ' covers one full patrol day.
                 Dim RunDate As Date = Format(Now.Date.AddDays(-1), "yyyy-MM-dd") & " 06:00:00"
@@ -54,11 +49,10 @@ Public Class fDetection
                     While Not RS.EOF
                         Dim IDSite As Double = RS.Fields("IDSite").Value
                         Dim IDAsset As Double = RS.Fields("IDAsset").Value
-                        Dim ReportDate As String = Format(Now, "yyyy-MM-dd")
                         ' The upper bound of 06:00:01 still counts a patrol that starts at exactly
                         ' 06:00:00.
-                        Dim PatrolCount As Double = RetrieveData("Select IDPatrol FROM PatrolAuditView WHERE IDAsset = " & RS.Fields("IDAsset").Value & " AND IDSite = " & RS.Fields("IDSite").Value & " AND PatrolStart > '" & Format(RunDate, "yyyy-MM-dd HH:mm:ss") & "' AND PatrolStart < '" & Format(RunDateEnd, "yyyy-MM-dd") & " 06:00:01'", "IDPatrol", False, False)
-                        If PatrolCount > 0 Then
+                        Dim IDPatrol As Double = RetrieveData("Select IDPatrol FROM PatrolAuditView WHERE IDAsset = " & RS.Fields("IDAsset").Value & " AND IDSite = " & RS.Fields("IDSite").Value & " AND PatrolStart > '" & Format(RunDate, "yyyy-MM-dd HH:mm:ss") & "' AND PatrolStart < '" & Format(RunDateEnd, "yyyy-MM-dd") & " 06:00:01'", "IDPatrol", False, False)
+                        If IDPatrol > 0 Then
                             'We dont want a older report generated then required....
                             GenerateStats(RS.Fields("IDSite").Value, RS.Fields("IDAsset").Value, RunDate, RunDateEnd)
                             'Create Report:
