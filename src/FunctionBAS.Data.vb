@@ -81,13 +81,10 @@ Partial Module FunctionBAS
             Dim rs As Recordset = RecordsetCreator(SQL)
             If rs.EOF = False Then
                 Dim i As Integer = 0
-
-                i = 0
                 Do While rs.EOF = False
                     DoEvents()
                     Dim exists As Boolean = False
                     Dim cols(rs.Fields.Count - 1) As String
-                    Dim x As Integer
                     For i = 0 To rs.Fields.Count - 1
                         Try
                             cols(i) = rs.Fields(i).Value
@@ -105,7 +102,6 @@ Partial Module FunctionBAS
                         End Try
                     Next
 
-                    x = 0
                     Dim dRow As Integer = 0
 
                     For dRow = 0 To dGrid.RowCount - 1
@@ -705,7 +701,6 @@ Partial Module FunctionBAS
         Dim sStructure As String = ""
 
         Try
-            Dim IDStruct As Double = IDStructure
             Dim IDParent As Double = IDStructure
             Do While (IDParent > 0)
                 Dim rs As Recordset = RecordsetCreator("Select IDStructure, UnitName, IDParent From OrgStructure Where IDStructure = " & IDParent)
@@ -717,7 +712,6 @@ Partial Module FunctionBAS
                         sStructure = rs.Fields("UnitName").Value & " -> " & sStructure
                     End If
                 Else
-                    IDStruct = IDParent
                     IDParent = 0
                 End If
                 rs.Close()

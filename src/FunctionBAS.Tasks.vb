@@ -56,10 +56,6 @@ Partial Module FunctionBAS
 
             rs.Close()
 
-            If rating = 0 Then
-                rating = rating
-            End If
-
         Catch ex As Exception
             Feedback(ex, "Error 457867: " & ex.Message, "", "Error")
         End Try
@@ -160,8 +156,7 @@ Partial Module FunctionBAS
                 rs = RecordsetCreator("Select * From StructureMembers Where IDStructure = " & IDStructure & " AND IDMember = " & IDStructure)
 
                 If rs.EOF Then
-                    Dim sq As String = "Insert Into StructureMembers (IDStructure, IDMember) Values (" & IDStructure & "," & IDStructure & ")"
-                    ExecuteCommand(sq)
+                    ExecuteCommand("Insert Into StructureMembers (IDStructure, IDMember) Values (" & IDStructure & "," & IDStructure & ")")
                 End If
 
                 rs.Close()
@@ -182,8 +177,7 @@ Partial Module FunctionBAS
                     rs2 = RecordsetCreator("Select * From StructureMembers Where IDStructure = " & IDStructure & " AND IDMember = " & _IDMember)
 
                     If rs2.EOF Then
-                        Dim sq As String = "Insert Into StructureMembers (IDStructure, IDMember) Values (" & IDStructure & "," & _IDMember & ")"
-                        ExecuteCommand(sq)
+                        ExecuteCommand("Insert Into StructureMembers (IDStructure, IDMember) Values (" & IDStructure & "," & _IDMember & ")")
                     End If
 
                     rs2.Close()
@@ -482,8 +476,7 @@ Partial Module FunctionBAS
             Cell = Cell.Replace("-", "")
 
             If Mail = "" And Cell = "" Then
-                res = 0
-                Return res
+                Return 0
             End If
 
             rs = RecordsetCreator("Select IDUser From Users Where IDPerson = " & IDPerson)
@@ -509,8 +502,7 @@ Partial Module FunctionBAS
 
 
                 Try
-                    Dim sMessage As String = ""
-                    sMessage = "Your Silo credentials: Username = " & Username & ", Password = " & pass
+                    Dim sMessage As String = "Your Silo credentials: Username = " & Username & ", Password = " & pass
 
                     If Mail <> "" Then
                         Dim res2 As String = SendMessage(Mail, sMessage, "Silo software registration", 0, "Diagnostics front end")
@@ -589,8 +581,7 @@ Partial Module FunctionBAS
     Function MonthDifference(StartDate As DateTime, EndDate As DateTime) As Integer
 
         Try
-            Dim res As Integer = DateDiff(DateInterval.Month, StartDate, EndDate)
-            Return res
+            Return DateDiff(DateInterval.Month, StartDate, EndDate)
         Catch
 
         End Try
