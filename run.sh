@@ -43,7 +43,9 @@ case "${1:-}" in
 test)
     build tests/PDFEngine4.Tests.vbproj
     runner=$(ls -d "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/nunit.consolerunner/*/tools/nunit3-console.exe | tail -n 1)
-    xvfb-run -a mono "$runner" --inprocess tests/bin/Debug/net48/PDFEngine4.Tests.dll
+    # Each engine the tests start is an X client of its own: without -noreset the server resets
+    # when the last client leaves, and an engine starting then finds no display.
+    xvfb-run -a -s "-screen 0 1280x1024x24 -noreset" mono "$runner" --inprocess tests/bin/Debug/net48/PDFEngine4.Tests.dll
     ;;
 start)
     mono stubs/ReportService/bin/Debug/net48/ReportService.exe "$API" stubs/ReportService/Templates "$REPORTS" &
