@@ -54,7 +54,7 @@ start)
     if [ -n "${DISPLAY:-}" ]; then
         mono src/bin/Debug/net48/PDFEngine4.exe
     else
-        xvfb-run -a mono src/bin/Debug/net48/PDFEngine4.exe
+        xvfb-run -a -s "-screen 0 1280x1024x24 -noreset" mono src/bin/Debug/net48/PDFEngine4.exe
     fi
     ;;
 *)
