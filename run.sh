@@ -18,8 +18,8 @@ if [ -n "$missing" ]; then
     DEBIAN_FRONTEND=noninteractive apt-get install -y $missing
 fi
 
-pg_ctlcluster 15 main start >/dev/null 2>&1 || true
-until pg_isready -h 127.0.0.1 -q; do sleep 1; done
+# pg_ctlcluster waits until the server takes connections, and fails with its log when it can't start.
+pg_isready -h 127.0.0.1 -q || pg_ctlcluster 15 main start
 sql() { su postgres -c "psql -v ON_ERROR_STOP=1 -qtA $*"; }
 [ "$(sql "-c \"SELECT 1 FROM pg_roles WHERE rolname = 'velrano'\"")" = 1 ] ||
     sql "-c \"CREATE ROLE velrano LOGIN PASSWORD 'velrano'\""
